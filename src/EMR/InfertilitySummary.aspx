@@ -1,4 +1,4 @@
-<%@ Page Language="VB" AutoEventWireup="false" CodeFile="InfertilitySummary.aspx.vb" Inherits="EMR_InfertilitySummary" %>
+<%@ Page Language="VB" AutoEventWireup="false" CodeBehind="InfertilitySummary.aspx.vb" Inherits="EMR_InfertilitySummary" %>
 
 <!DOCTYPE html>
 
@@ -11,10 +11,24 @@
     <link href="../css/EMRPatientRecord.css" rel="stylesheet" type="text/css" />
     <link href="../jqueryui/css/cupertino/jquery-ui-1.10.0.custom.css" rel="stylesheet" />
 
+    <script src="../node_modules/jquery/dist/jquery.min.js" type="text/javascript"></script>
     <script src="../Js/Json.js" type="text/javascript"></script>
 
     <script type="text/javascript" language="javascript">
         var visitNo = 0;
+        var PatNo = '<%=HttpUtility.JavaScriptStringEncode(Request("pt_no"))%>';
+
+        function fnLoadNewSummary(opnkey) {
+            $.getJSON("../AjaxRequest.aspx?ReqType=EMR-Infertility&Pt_No=" + PatNo + "&opnkey=" + opnkey, fnShowSummary);
+        }
+
+        function fnShowSummary(result) {
+            $("#divDashboard").empty();
+            $.each(result.Table, function (i, row) {
+                $("#divDashboard").append($("<p/>").text(row.VISITDATE + " : " + row.SUMMARY));
+            });
+        }
+
         $(document).ready(function () {
        
             var Qstring = GetQueryString('OPNKey');
@@ -87,6 +101,7 @@
                     cache: false,
                     success: function (response) {
                         var result = jQuery.parseJSON(response.d);
+                        fnShowSummary(result);
                         
                     },
                     error: function OnError(XMLHttpRequest, textStatus, errorThrown) {
@@ -127,7 +142,7 @@
                 error: function OnError(XMLHttpRequest, textStatus, errorThrown) {
                     alert("Message:" + XMLHttpRequest.responseText + "\n textStatus:" + textStatus + "\n errorThrown:" + errorThrown);
                 },
-                url: "../../emr/AjaxRequest.aspx?ReqType=EMR-PATIENTSUMNEXTRC&pt_no=" + PatNo + "&OpnKey=0  ",
+                url: "../AjaxRequest.aspx?ReqType=EMR-PATIENTSUMNEXTRC&pt_no=" + PatNo + "&OpnKey=0  ",
                 data: null
             });
 
