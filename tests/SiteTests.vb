@@ -8,7 +8,7 @@ Public Class SiteTests
         Return Regex.Match(html, "id=""" & id & """[^>]*>([^<]*)<").Groups(1).Value
     End Function
 
-    Private Shared Function OpenTable(ByVal json As String) As Integer()
+    Private Shared Function OpnKeys(ByVal json As String) As Integer()
         Return JObject.Parse(json)("Table").Select(Function(row) CInt(row("OPNKEY"))).ToArray()
     End Function
 
@@ -29,7 +29,7 @@ Public Class SiteTests
 
     <Fact>
     Public Sub InfertilityAnswersThePatientsRecordsOrTheOneOfOpnkey()
-        Assert.Equal({9002, 9001}, OpenTable(Http.GetStringAsync(Site & "AjaxRequest.aspx?ReqType=EMR-Infertility&Pt_No=T1&opnkey=0&DoCode=TD1&EntryFrom=DB").Result))
+        Assert.Equal({9002, 9001}, OpnKeys(Http.GetStringAsync(Site & "AjaxRequest.aspx?ReqType=EMR-Infertility&Pt_No=T1&opnkey=0&DoCode=TD1&EntryFrom=DB").Result))
         ' the page's urls repeat keys, which ASP.NET joins: the first value counts
         Dim json As String = Http.GetStringAsync(Site & "AjaxRequest.aspx?ReqType=EMR-Infertility&Pt_No=T1&opnkey=9001&DoCode=TD1&VisitNo=1&pt_no=T1&opnkey=9001&EntryFrom=EMR").Result
         Assert.Equal("{""Table"":[{""OPNKEY"":9001,""DOCODE"":""TD1"",""VISITNO"":1,""VISITDATE"":""02/11/2026"",""SUMMARY"":""First visit: tubal patency normal.""}]}", json)
@@ -39,15 +39,15 @@ Public Class SiteTests
     <Fact>
     Public Sub NextRecordIsAnsweredAsAJsonString()
         Dim answer = Function(opnKey As String) Http.PostAsync(Site & "AjaxRequest.aspx?ReqType=EMR-PATIENTSUMNEXTRC&pt_no=T1&OpnKey=" & opnKey, Nothing).Result.Content.ReadAsStringAsync().Result
-        Assert.Equal({9001}, OpenTable(JToken.Parse(answer("0%20%20")).Value(Of String)()))
-        Assert.Empty(OpenTable(JToken.Parse(answer("9002")).Value(Of String)()))
+        Assert.Equal({9001}, OpnKeys(JToken.Parse(answer("0%20%20")).Value(Of String)()))
+        Assert.Empty(OpnKeys(JToken.Parse(answer("9002")).Value(Of String)()))
     End Sub
 
     <Fact>
     Public Sub PostedRequestUrlIsAnsweredAsD()
         Dim answer = Function(opnKey As Integer) JObject.Parse(Http.PostAsync(Site & "AjaxRequest.aspx", New StringContent("../AjaxRequest.aspx?ReqType=GYNEPATHISTORY&opnkey=" & opnKey & "&Pt_No=T1&VisitNo=2&DoCode=TD1&EntryFrom=&pt_no=T1&VisitNo=2&DoCode=TD1")).Result.Content.ReadAsStringAsync().Result)("d").Value(Of String)()
-        Assert.Equal({9001}, OpenTable(answer(9002)))
-        Assert.Equal({9002, 9001}, OpenTable(answer(0)))
+        Assert.Equal({9001}, OpnKeys(answer(9002)))
+        Assert.Equal({9002, 9001}, OpnKeys(answer(0)))
     End Sub
 
     ' Opens the page in headless Chromium and waits for its requests; it fails on a script error
